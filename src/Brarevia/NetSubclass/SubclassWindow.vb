@@ -71,46 +71,46 @@ Public Class SubclassWindow
 	''' <param name="m">Object representing the Windows message</param>
 	<DebuggerStepThrough()> _
 	Protected Overrides Sub WndProc(ByRef m As Message)
-		Dim PASS_TO_DEFAULT_WNDPROC As Boolean
-		Dim RETURN_VALUE As Integer
+		Dim handled As Boolean
+		Dim returnValue As Integer
 
-		Dim doesModuleWantThisID As Boolean = Me._enabled
+		Dim intercept As Boolean = Me._enabled
 		' Handled starts False, so default handling runs unless a MessageBefore handler sets it
 		' True.
-		PASS_TO_DEFAULT_WNDPROC = False : RETURN_VALUE = 0
+		handled = False : returnValue = 0
 
-		If doesModuleWantThisID = True Then
+		If intercept = True Then
 			' An empty filter list means every message is intercepted.
 			If Me._filterList.Count > 0 Then
 				' Message 0 is the posted return value, so it is filtered by the original message
 				' ID it carries in wParam.
 				If m.Msg = 0 Then
-					doesModuleWantThisID = Me._filterList.Contains(m.WParam.ToInt32())
+					intercept = Me._filterList.Contains(m.WParam.ToInt32())
 				Else
-					doesModuleWantThisID = Me._filterList.Contains(m.Msg)
+					intercept = Me._filterList.Contains(m.Msg)
 				End If
 			End If
 		End If
 
-		If doesModuleWantThisID = True Then
+		If intercept = True Then
 			If m.Msg = 0 Then
 				RaiseEvent MessagePosted(m.WParam.ToInt32(), m.LParam.ToInt32())
 			Else
 				'Raise the MessageBefore event
-				RaiseEvent MessageBefore(m, PASS_TO_DEFAULT_WNDPROC, RETURN_VALUE)
+				RaiseEvent MessageBefore(m, handled, returnValue)
 
-				'if the PASS_TO_DEFAULT_WNDPROC was set to false then call the default wndproc as this is a window sub-class
-				If PASS_TO_DEFAULT_WNDPROC = False Then MyBase.WndProc(m)
+				'if Handled was left False then call the default wndproc as this is a window sub-class
+				If handled = False Then MyBase.WndProc(m)
 
 				'Then raise the MessageAfter event
-				RaiseEvent MessageAfter(m, RETURN_VALUE)
+				RaiseEvent MessageAfter(m, returnValue)
 
-				'If RETURN_VALUE <> 0 then post it back to the window
-				If RETURN_VALUE <> 0 Then
+				'If returnValue <> 0 then post it back to the window
+				If returnValue <> 0 Then
 					' A nonzero return value is posted back as message 0, with wParam holding the
 					' original message ID and lParam the value. For example, message 16 with
 					' return value 5 later raises MessagePosted(16, 5).
-					WindowMessageDispatcher.NativeMethods.PostMessage(m.HWnd, 0, New IntPtr(m.Msg), New IntPtr(RETURN_VALUE))
+					WindowMessageDispatcher.NativeMethods.PostMessage(m.HWnd, 0, New IntPtr(m.Msg), New IntPtr(returnValue))
 				End If
 			End If
 		Else
