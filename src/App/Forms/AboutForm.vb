@@ -8,7 +8,7 @@ Friend Class AboutForm
         Me.Close()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub AboutForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.LabVersion.Text = Strings.DecodeBase64Text("VgBlAHIAcwBpAG8AbgAgAA==") & GetVersion()
     End Sub
 
